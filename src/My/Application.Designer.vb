@@ -1,0 +1,25 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace My
+
+    'HINWEIS: Diese Datei wird automatisch generiert. Ändern Sie sie nicht direkt. Wechseln Sie zum
+    ' Projekt-Designer, um Änderungen vorzunehmen (Eigenschaften > Anwendung).
+    Partial Friend Class MyApplication
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = false
+            Me.EnableVisualStyles = true
+            Me.SaveMySettingsOnExit = true
+            Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.ObvaNia.MainForm
+        End Sub
+    End Class
+End Namespace
