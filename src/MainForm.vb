@@ -542,8 +542,8 @@ Public Class MainForm
             ' The strips are named after the menu file: "C:\m\tools.men" gives
             ' "C:\m\tools_LargeImage.bmp" and "C:\m\tools_SmallImage.bmp". If they cannot be
             ' written, the menu file has already been saved.
-            ListImageLarge.Save(Path.GetDirectoryName(tbMenuefile.Text) & "\" & Path.GetFileNameWithoutExtension(tbMenuefile.Text) & "_LargeImage.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
-            ListImageSmall.Save(Path.GetDirectoryName(tbMenuefile.Text) & "\" & Path.GetFileNameWithoutExtension(tbMenuefile.Text) & "_SmallImage.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+            ListImageLarge.Save(Path.Combine(Path.GetDirectoryName(tbMenuefile.Text), Path.GetFileNameWithoutExtension(tbMenuefile.Text) & "_LargeImage.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
+            ListImageSmall.Save(Path.Combine(Path.GetDirectoryName(tbMenuefile.Text), Path.GetFileNameWithoutExtension(tbMenuefile.Text) & "_SmallImage.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
         Catch ex As Exception
             MessageBox.Show("ListBitmaps konnten nicht erstellt werden!", FormTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
