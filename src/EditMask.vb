@@ -284,7 +284,7 @@ Public Class EditMask
 
         ' Placeholder tokens are replaced with the main form's exe and macro paths before the
         ' existence check.
-        If Not System.IO.File.Exists(tbIconFile.Text.Replace("%EXECPATH%", Exepath).Replace("%MACROPATH%", Macropath)) Then
+        If Not System.IO.File.Exists(tbIconFile.Text.Replace("%EXEPATH%", Exepath).Replace("%MACROPATH%", Macropath)) Then
             TSB_OK.Enabled = False
             Exit Sub
         End If
