@@ -577,7 +577,7 @@ Public Class MainForm
         TSStatusLabel.Text = txt
     End Sub
 
-    Private Sub DataGridView_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView.CellContentDoubleClick
+    Private Sub DataGridView_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView.CellDoubleClick
         TSB_EDIT_Click(sender, e)
     End Sub
 
