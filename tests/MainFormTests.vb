@@ -44,7 +44,7 @@ Public Class MainFormTests
         Dim fx As New Fixture
         Dim f As New MainForm
         f.tbMenuefile.Text = fx.Menu()
-        Press(f, Keys.F5)
+        Answer(Sub() Press(f, Keys.F5))
         Assert.Empty(Texts(f))
         f.Dispose()
     End Sub
