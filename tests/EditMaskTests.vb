@@ -2,10 +2,6 @@ Imports System.Reflection
 Imports ObvaNia
 
 Public Class EditMaskTests
-    Private Shared Function Row(f As MainForm, i As Integer) As String()
-        Return f.DataGridView.Rows(i).Cells.Cast(Of DataGridViewCell).Skip(1).Select(Function(c) CStr(c.Value)).ToArray()
-    End Function
-
     ' Job 8
     <Fact>
     Public Sub Add_InsertsTheNewRowAboveTheCurrentRow()
@@ -29,7 +25,7 @@ Public Class EditMaskTests
                End Sub)
         Assert.Equal({"Eins", "Neu", "--", "Zwei"}, Texts(f))
         Assert.Equal({"Neu", "TN", "%EXEPATH%/b.bmp", "%EXEPATH%/prog.exe", "Tip neu"}, Row(f, 1))
-        Assert.Equal(Color.Blue.ToArgb(), DirectCast(f.DataGridView.Rows(1).Cells(0).Value, Bitmap).GetPixel(0, 0).ToArgb())
+        Assert.Equal(Color.Blue.ToArgb(), Pixel(f.DataGridView.Rows(1).Cells(0).Value, 0, 0))
         Assert.Equal("4", f.lblRowCount.Text)
         Assert.Equal(96, f.ListImageSmall.Width)
     End Sub
@@ -127,7 +123,7 @@ Public Class EditMaskTests
                    m.TSB_OK.PerformClick()
                End Sub)
         Assert.Equal({"Zwei neu", "N", "%MACROPATH%/a.bmp", "VBA:%MACROPATH%/m.swp@Mod@Start", "Tip zwei"}, Row(f, 2))
-        Assert.Equal(Color.Red.ToArgb(), DirectCast(f.DataGridView.Rows(2).Cells(0).Value, Bitmap).GetPixel(0, 0).ToArgb())
+        Assert.Equal(Color.Red.ToArgb(), Pixel(f.DataGridView.Rows(2).Cells(0).Value, 0, 0))
     End Sub
 
     <Fact>

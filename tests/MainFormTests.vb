@@ -3,10 +3,6 @@ Imports ObvaNia
 Public Class MainFormTests
     Private ReadOnly Iso As Text.Encoding = Text.Encoding.GetEncoding("iso8859-1")
 
-    Private Shared Function Pixel(img As Image, x As Integer, y As Integer) As Integer
-        Return DirectCast(img, Bitmap).GetPixel(x, y).ToArgb()
-    End Function
-
     ' Job 1
     <Fact>
     Public Sub Start_RestoresTheSettingsAndReadsTheMenuFile()
@@ -70,10 +66,9 @@ Public Class MainFormTests
         fx.Menu(lines:={"# Kommentar", "", "   ", " #eingerückt", "Kurz|T", "Lang|B|||Tip|zuviel", "--"})
         Dim f = Start(fx)
         Assert.Equal({" #eingerückt", "Kurz", "Lang", "--"}, Texts(f))
-        Dim cells = Function(i As Integer) f.DataGridView.Rows(i).Cells.Cast(Of DataGridViewCell).Skip(1).Select(Function(c) CStr(c.Value)).ToArray()
-        Assert.Equal({"Kurz", "T", "", "", ""}, cells(1))
-        Assert.Equal({"Lang", "B", "", "", "Tip"}, cells(2))
-        Assert.Equal({"--", "", "", "", ""}, cells(3))
+        Assert.Equal({"Kurz", "T", "", "", ""}, Row(f, 1))
+        Assert.Equal({"Lang", "B", "", "", "Tip"}, Row(f, 2))
+        Assert.Equal({"--", "", "", "", ""}, Row(f, 3))
         Assert.NotNull(f.DataGridView.Rows(3).Cells(0).Value)
     End Sub
 

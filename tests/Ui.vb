@@ -85,6 +85,15 @@ Friend Module Ui
     Function Texts(f As MainForm) As String()
         Return f.DataGridView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(MainForm.dgvColText).Value)).ToArray()
     End Function
+
+    ''' <summary>The five text cells of a grid row.</summary>
+    Function Row(f As MainForm, i As Integer) As String()
+        Return f.DataGridView.Rows(i).Cells.Cast(Of DataGridViewCell).Skip(1).Select(Function(c) CStr(c.Value)).ToArray()
+    End Function
+
+    Function Pixel(img As Image, x As Integer, y As Integer) As Integer
+        Return DirectCast(img, Bitmap).GetPixel(x, y).ToArgb()
+    End Function
 End Module
 
 ''' <summary>A temporary folder with icons, a logo, a program, a macro and menu files.</summary>
