@@ -63,12 +63,12 @@ Public Class MainForm
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function Shortpathname(ByVal Longpathname As String) As String
-        Shortpathname = ""
+        Shortpathname = Longpathname
         ' Reverse of LongPathname. String.Replace raises ArgumentException for an empty search
-        ' string, so both path boxes must hold text when this runs. SaveFile calls it for the logo
+        ' string, so an empty path box puts no placeholder back. SaveFile calls it for the logo
         ' path.
-        Shortpathname = Longpathname.Replace(tbMacropath.Text, "%MACROPATH%")
-        Shortpathname = Shortpathname.Replace(tbExepath.Text, "%EXEPATH%")
+        If tbMacropath.Text <> "" Then Shortpathname = Shortpathname.Replace(tbMacropath.Text, "%MACROPATH%")
+        If tbExepath.Text <> "" Then Shortpathname = Shortpathname.Replace(tbExepath.Text, "%EXEPATH%")
     End Function
 
 
@@ -472,70 +472,72 @@ Public Class MainForm
         End Try
 
         Status("Speichere Datei " & tbMenuefile.Text)
-        Dim sr As New StreamWriter(fs, System.Text.Encoding.GetEncoding("iso8859-1"))
+        ' The writer and the file are closed also when writing fails.
+        Using sr As New StreamWriter(fs, System.Text.Encoding.GetEncoding("iso8859-1"))
 
-        ' Every header line starts with "#" in the first column, so ReadFile skips it.
-        sr.WriteLine("# Menüdefinition")
-        sr.WriteLine("# Menüdatei erstellt mit SYLERIX-Menue-Editor Version 2")
-        sr.WriteLine("# Aufbau:")
-        sr.WriteLine("# Kommentare mit Gartenzaun")
-        sr.WriteLine("# Menütitel wird mit MENUE:<Menüname> eingeleitet")
-        sr.WriteLine("# Menüzeile: 1. Menütext, ")
-        sr.WriteLine("#           2. Kontext: Z=Zeichnung, B=Baugruppe, T=Part, N=nichts geöffnet, Kombinationen möglich, z.B. ZP")
-        sr.WriteLine("#           3. BMP-Bild für Menüeintrag, 16x16 Pixel,")
-        sr.WriteLine("#           4. Dateiname mit Pfad des ausführbaren Programmes,")
-        sr.WriteLine("#           5. Hint (Beschreibung in der SYLERIX-Statuszeile)")
-        sr.WriteLine("#")
-        sr.WriteLine("# Alle Einträge mit | getrennt")
-        sr.WriteLine("# Beispiel:  Programm1|ZT|c:\bilder\Bitmap1.bmp|c:\programme\programm1\Programm1.exe")
-        sr.WriteLine("# VBA-Makros müssen in dieser Form angegeben werden (Spalte 4):")
-        sr.WriteLine("#           VBA:<Dateiname>@<Modulname>@<Sub-Name>")
-        sr.WriteLine("# Trennlinie bzw. Abstand wird mit -- angegeben")
-        sr.WriteLine("#")
-        sr.WriteLine("# Platzhalter für ausführbare Programme: %EXEPATH%")
-        sr.WriteLine("# %EXEPATH% wird ersetzt durch den Registry-Eintrag")
-        sr.WriteLine("# [HKEY_CURRENT_USER\Software\VB and VBA Program Settings\BRAVIBEX\Einstellungen], Zeichenfolge ""SYLERIX-VB-PATH""")
-        sr.WriteLine("# Wenn dieser Registry-Eintrag nicht existiert, wird hier ""C:\Program Files (x86)"" verwendet")
-        sr.WriteLine("#")
-        sr.WriteLine("# Platzhalter für ausführbare Programme: %MACROPATH%")
-        sr.WriteLine("# %MACROPATH% wird ersetzt durch den Registry-Eintrag")
-        sr.WriteLine("# [HKEY_CURRENT_USER\Software\VB and VBA Program Settings\BRAVIBEX\Einstellungen], Zeichenfolge ""SYLERIX-MACRO-PATH""")
-        sr.WriteLine("# Wenn dieser Registry-Eintrag nicht existiert, wird hier ""c:\programme\solidworks\macros"" verwendet")
-        sr.WriteLine("#")
-        sr.WriteLine("##################################################################")
-        sr.WriteLine("#")
-        sr.WriteLine("# Menütitel:")
-        sr.WriteLine("MENUE:" & Trim(tbMenueTitle.Text))
-        sr.WriteLine("#")
-        sr.WriteLine("# LOGO-Bitmap (BMP-Datei mit vorzugsweise 24x24 Pixeln)")
-        ' The logo path is written with placeholders again, the reverse of what ReadFile did.
-        sr.WriteLine("LOGO:" & Shortpathname(Trim(tbToolbarIcon.Text)))
-        sr.WriteLine("#")
-        sr.WriteLine("# Inhalt:")
-        If (DataGridView.Rows.Count > 0) Then
-            For zeilennummer = 0 To DataGridView.Rows.Count - 1
-                zeilenkopf = ""
-                With Me.DataGridView
-                    zeilenkopf = .Rows(zeilennummer).Cells(dgvColText).Value
-                    ' Rows with blank text are left out. Other fields are written as stored, e.g.
-                    ' "P1|ZT|%MACROPATH%\p.bmp|c:\p.exe|Start".
-                    If Not Trim(zeilenkopf) = "" Then
-                        If Not zeilenkopf = "--" Then
-                            zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColKontext).Value
-                            zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColIconName).Value
-                            zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColExeFile).Value
-                            zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvcolTooltipp).Value
-                        End If 'Text = "--"
-                        sr.WriteLine(zeilenkopf)
-                    End If
-                End With
-            Next 'zeilennummer
-        Else
-            ' With no rows, the header, title and logo are still written.
-            MessageBox.Show("Keine Zeilen zum Schreiben vorhanden.", FormTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
+            ' Every header line starts with "#" in the first column, so ReadFile skips it.
+            sr.WriteLine("# Menüdefinition")
+            sr.WriteLine("# Menüdatei erstellt mit SYLERIX-Menue-Editor Version 2")
+            sr.WriteLine("# Aufbau:")
+            sr.WriteLine("# Kommentare mit Gartenzaun")
+            sr.WriteLine("# Menütitel wird mit MENUE:<Menüname> eingeleitet")
+            sr.WriteLine("# Menüzeile: 1. Menütext, ")
+            sr.WriteLine("#           2. Kontext: Z=Zeichnung, B=Baugruppe, T=Part, N=nichts geöffnet, Kombinationen möglich, z.B. ZP")
+            sr.WriteLine("#           3. BMP-Bild für Menüeintrag, 16x16 Pixel,")
+            sr.WriteLine("#           4. Dateiname mit Pfad des ausführbaren Programmes,")
+            sr.WriteLine("#           5. Hint (Beschreibung in der SYLERIX-Statuszeile)")
+            sr.WriteLine("#")
+            sr.WriteLine("# Alle Einträge mit | getrennt")
+            sr.WriteLine("# Beispiel:  Programm1|ZT|c:\bilder\Bitmap1.bmp|c:\programme\programm1\Programm1.exe")
+            sr.WriteLine("# VBA-Makros müssen in dieser Form angegeben werden (Spalte 4):")
+            sr.WriteLine("#           VBA:<Dateiname>@<Modulname>@<Sub-Name>")
+            sr.WriteLine("# Trennlinie bzw. Abstand wird mit -- angegeben")
+            sr.WriteLine("#")
+            sr.WriteLine("# Platzhalter für ausführbare Programme: %EXEPATH%")
+            sr.WriteLine("# %EXEPATH% wird ersetzt durch den Registry-Eintrag")
+            sr.WriteLine("# [HKEY_CURRENT_USER\Software\VB and VBA Program Settings\BRAVIBEX\Einstellungen], Zeichenfolge ""SYLERIX-VB-PATH""")
+            sr.WriteLine("# Wenn dieser Registry-Eintrag nicht existiert, wird hier ""C:\Program Files (x86)"" verwendet")
+            sr.WriteLine("#")
+            sr.WriteLine("# Platzhalter für ausführbare Programme: %MACROPATH%")
+            sr.WriteLine("# %MACROPATH% wird ersetzt durch den Registry-Eintrag")
+            sr.WriteLine("# [HKEY_CURRENT_USER\Software\VB and VBA Program Settings\BRAVIBEX\Einstellungen], Zeichenfolge ""SYLERIX-MACRO-PATH""")
+            sr.WriteLine("# Wenn dieser Registry-Eintrag nicht existiert, wird hier ""c:\programme\solidworks\macros"" verwendet")
+            sr.WriteLine("#")
+            sr.WriteLine("##################################################################")
+            sr.WriteLine("#")
+            sr.WriteLine("# Menütitel:")
+            sr.WriteLine("MENUE:" & Trim(tbMenueTitle.Text))
+            sr.WriteLine("#")
+            sr.WriteLine("# LOGO-Bitmap (BMP-Datei mit vorzugsweise 24x24 Pixeln)")
+            ' The logo path is written with placeholders again, the reverse of what ReadFile did.
+            sr.WriteLine("LOGO:" & Shortpathname(Trim(tbToolbarIcon.Text)))
+            sr.WriteLine("#")
+            sr.WriteLine("# Inhalt:")
+            If (DataGridView.Rows.Count > 0) Then
+                For zeilennummer = 0 To DataGridView.Rows.Count - 1
+                    zeilenkopf = ""
+                    With Me.DataGridView
+                        zeilenkopf = .Rows(zeilennummer).Cells(dgvColText).Value
+                        ' Rows with blank text are left out. Other fields are written as stored, e.g.
+                        ' "P1|ZT|%MACROPATH%\p.bmp|c:\p.exe|Start".
+                        If Not Trim(zeilenkopf) = "" Then
+                            If Not zeilenkopf = "--" Then
+                                zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColKontext).Value
+                                zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColIconName).Value
+                                zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColExeFile).Value
+                                zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvcolTooltipp).Value
+                            End If 'Text = "--"
+                            sr.WriteLine(zeilenkopf)
+                        End If
+                    End With
+                Next 'zeilennummer
+            Else
+                ' With no rows, the header, title and logo are still written.
+                MessageBox.Show("Keine Zeilen zum Schreiben vorhanden.", FormTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
 
-        sr.Close()
+            sr.Close()
+        End Using
         fs.Close()
         Status("Speichere ListBitmaps ...")
         Try
@@ -587,12 +589,14 @@ Public Class MainForm
 
     Private Sub TSB_SAVE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_SAVE.Click
         Status("Datei speichern ...")
-        ' The logo file must exist before anything is written.
+        ' The logo file must exist before anything is written. Paths and status follow only a
+        ' successful save.
         If Not File.Exists(tbToolbarIcon.Text) Then
             MessageBox.Show("Bitte erst gültige Bitmap für Toolbox-Logo auswählen!", "Fehler beim Speichern!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
         result = SaveFile()
+        If Not result Then Exit Sub
         SaveRegistry()
         Status("Datei gespeichert.")
     End Sub

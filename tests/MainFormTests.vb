@@ -137,8 +137,10 @@ Public Class MainFormTests
         Assert.Equal("ohneordner.men", f.tbMenuefile.Text)
         Assert.False(IO.File.Exists("ohneordner.men"))
         f.tbMenuefile.Text = Path.Combine(fx.Dir, "neu")
+        f.tbMacropath.Text = ""
         Assert.Empty(save())
         Assert.Contains("MENUE:Titel", IO.File.ReadAllLines(Path.Combine(fx.Dir, "neu.men"), Iso))
+        Assert.Contains("LOGO:" & fx.Logo, IO.File.ReadAllLines(Path.Combine(fx.Dir, "neu.men"), Iso))
         Assert.True(IO.File.Exists(Path.Combine(fx.Dir, "neu_SmallImage.bmp")))
     End Sub
 
