@@ -40,6 +40,8 @@ Public Class EditMask
         ' Handlers fire while the fields are filled below. The CheckIf methods return early until
         ' interactive is True, so the checks run once, in order, at the end of Load.
         interactive = False
+        ' The icon of the last opening is released, so its file is not kept open.
+        If pbIcon.Image IsNot Nothing Then pbIcon.Image.Dispose()
         Macropath = MainForm.tbMacropath.Text
         Exepath = MainForm.tbExepath.Text
         TSStatusLabel.Text = ""
@@ -157,6 +159,7 @@ Public Class EditMask
 
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Pathname = .FileName
+                pbIcon.Image.Dispose()
                 Try
                     pbIcon.Image = New Bitmap(Pathname)
                 Catch ex As Exception

@@ -322,6 +322,11 @@ Public Class MainForm
                 pbImageListLarge.Image = ListImageLarge
 
             End Using
+            ' The icons and the logo loaded from files are released, so the files are not kept open.
+            For j = 0 To IconFile.Length - 1
+                If File.Exists(IconFile(j)) Then BmpList(j).Dispose()
+            Next
+            If FileName <> "" Then BmpList(BmpList.GetUpperBound(0)).Dispose()
 
         Catch ex As Exception
 
