@@ -11,8 +11,8 @@ Public Class EditMask
     Public isNewLine As Boolean = False
     Private interactive As Boolean = False
     ''' <summary>
-    ''' KeyPreview is set, so the form sees keys before the focused control. Enter confirms and
-    ''' Escape cancels.
+    ''' KeyPreview is set, so the form sees keys before the focused control. Enter confirms while
+    ''' OK is enabled, and Escape cancels.
     ''' </summary>
     Private Sub Mainform_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.Control Then
@@ -25,8 +25,9 @@ Public Class EditMask
             Select Case e.KeyCode.ToString.ToUpper
                 Case "F1"
                 Case "F5"
-                Case "RETURN"
-                    TSB_OK_Click(Me, e)
+                Case "RETURN", "ENTER"
+                    ' Mono names this key "Enter". Like a click, it confirms only while OK is enabled.
+                    If TSB_OK.Enabled Then TSB_OK_Click(Me, e)
                 Case "DELETE"
                 Case "ADD"
                 Case "OEMPLUS"

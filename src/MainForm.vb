@@ -95,7 +95,8 @@ Public Class MainForm
 
             ElseIf s = "F5" Then
                 TSB_RELOAD_Click(Me, e)
-            ElseIf s = "RETURN" Then
+            ElseIf s = "RETURN" Or s = "ENTER" Then
+                ' Mono names this key "Enter".
                 DataGridView.Focus()
             ElseIf s = "DELETE" Then
                 ' Delete and the plus keys act only while the grid has focus, so they keep their

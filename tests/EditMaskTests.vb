@@ -81,6 +81,8 @@ Public Class EditMaskTests
                    m.tbIconFile.Text = "%EXEPATH%/b.bmp"
                    m.tbExecFile.Text = "%EXEPATH%/prog.exe"
                    Assert.False(m.TSB_OK.Enabled)
+                   Press(m, Keys.Return)
+                   Assert.True(m.Visible)
                    ' The letters come in T, B, Z, N order, whatever the order of the ticks.
                    For Each box In {m.cbN, m.cbZ, m.cbB, m.cbT}
                        box.Checked = True
@@ -120,7 +122,7 @@ Public Class EditMaskTests
                    m.tbMenueText.Text = "Zwei neu"
                    m.tbIconFile.Text = "%MACROPATH%/a.bmp"
                    m.tbSub.Text = "Start"
-                   m.TSB_OK.PerformClick()
+                   Press(m, Keys.Return)
                End Sub)
         Assert.Equal({"Zwei neu", "N", "%MACROPATH%/a.bmp", "VBA:%MACROPATH%/m.swp@Mod@Start", "Tip zwei"}, Row(f, 2))
         Assert.Equal(Color.Red.ToArgb(), Pixel(f.DataGridView.Rows(2).Cells(0).Value, 0, 0))
