@@ -273,7 +273,7 @@ Public Class EditMask
 
         If Not interactive Then Exit Sub
 
-        If tbMenueText.Text = "--" Then
+        If tbMenueText.Text.Trim = "--" Then
             TSB_OK.Enabled = True
             Exit Sub
         End If
