@@ -725,6 +725,8 @@ Public Class MainForm
     End Sub
 
     Private Sub TSB_EDIT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_EDIT.Click
+        ' Without a current row, e.g. on an empty grid, there is nothing to edit.
+        If DataGridView.CurrentCell Is Nothing Then Exit Sub
         Editmode = Editmodes.e_Edit
         EditMask.isNewLine = False
         If EditMask.ShowDialog() = Windows.Forms.DialogResult.OK Then

@@ -129,6 +129,12 @@ Public Class EditMaskTests
     End Sub
 
     <Fact>
+    Public Sub Edit_WithoutRows_OpensNothing()
+        Dim f = Start()
+        Assert.Empty(Answer(Sub() f.TSB_EDIT.PerformClick()))
+    End Sub
+
+    <Fact>
     Public Sub Edit_LocksASeparatorRow_AndEscapeChangesNothing()
         Dim fx As New Fixture
         fx.Menu()
