@@ -708,12 +708,13 @@ Public Class MainForm
         Editmode = Editmodes.e_Add
         EditMask.isNewLine = True
         If EditMask.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' Y is -1 when there is no current cell. The new row is then appended; otherwise it is
-            ' inserted above the current row.
-            If DataGridView.CurrentCellAddress.Y < 0 Then
+            ' Without a current cell the new row is appended; otherwise it is inserted above the
+            ' current row. Mono's CurrentCellAddress does not follow a row inserted above it, so
+            ' the current cell's own row index is taken.
+            If DataGridView.CurrentCell Is Nothing Then
                 DataGridView.Rows.Add(DGVRowBuffer)
             Else
-                DataGridView.Rows.Insert(DataGridView.CurrentCellAddress.Y, DGVRowBuffer)
+                DataGridView.Rows.Insert(DataGridView.CurrentCell.RowIndex, DGVRowBuffer)
             End If
             ' A fresh buffer, so the next add starts with empty fields.
             DGVRowBuffer = {Nothing, "", "", "", "", ""}

@@ -28,6 +28,13 @@ Public Class EditMaskTests
         Assert.Equal(Color.Blue.ToArgb(), Pixel(f.DataGridView.Rows(1).Cells(0).Value, 0, 0))
         Assert.Equal("4", f.lblRowCount.Text)
         Assert.Equal(96, f.ListImageSmall.Width)
+        ' The current row moved down with the new row above it, and the next one goes above it again.
+        Answer(Sub() f.TSB_ADD.PerformClick(),
+               Sub(m)
+                   m.BtnSeparator.PerformClick()
+                   m.TSB_OK.PerformClick()
+               End Sub)
+        Assert.Equal({"Eins", "Neu", "--", "--", "Zwei"}, Texts(f))
     End Sub
 
     <Fact>
