@@ -42,7 +42,7 @@ Public Class EditMask
         ' interactive is True, so the checks run once, in order, at the end of Load.
         interactive = False
         ' The icon of the last opening is released, so its file is not kept open.
-        If pbIcon.Image IsNot Nothing Then pbIcon.Image.Dispose()
+        pbIcon.Image.Dispose()
         Macropath = MainForm.tbMacropath.Text
         Exepath = MainForm.tbExepath.Text
         TSStatusLabel.Text = ""
