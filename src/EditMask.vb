@@ -73,7 +73,7 @@ Public Class EditMask
             Else
                 lblMenueline.Text = "Bearbeiten Menüzeile Nr. " & (selectedLine + 1).ToString
 
-                tbMenueText.Text = .Rows(selectedLine).Cells(1).Value.ToString
+                tbMenueText.Text = .Rows(selectedLine).Cells(MainForm.dgvColText).Value.ToString
                 ' For a separator, only the menu text stays editable. Disabling the group boxes
                 ' also disables the context checkboxes and macro fields inside them.
                 If tbMenueText.Text.Trim = "--" Then
@@ -90,13 +90,13 @@ Public Class EditMask
                 ' Each letter in column 2 ticks one box, in any order and any case. Each tick runs
                 ' CreateContextString, so tbKontext is rebuilt in T, B, Z, N order; for example,
                 ' "nz" becomes "ZN".
-                line = .Rows(selectedLine).Cells(2).Value.ToString.ToUpper
+                line = .Rows(selectedLine).Cells(MainForm.dgvColKontext).Value.ToString.ToUpper
                 If line.Contains("T") Then cbT.Checked = True
                 If line.Contains("N") Then cbN.Checked = True
                 If line.Contains("Z") Then cbZ.Checked = True
                 If line.Contains("B") Then cbB.Checked = True
 
-                tbIconFile.Text = .Rows(selectedLine).Cells(3).Value.ToString
+                tbIconFile.Text = .Rows(selectedLine).Cells(MainForm.dgvColIconName).Value.ToString
                 ' The icon column may hold a shortened path, so it is expanded before loading. If
                 ' the bitmap can't be loaded, the cancel image is shown instead of failing Load.
                 line = MainForm.LongPathname(tbIconFile.Text)
@@ -106,7 +106,7 @@ Public Class EditMask
                     pbIcon.Image = My.Resources.SYLERIX_Cancel_48
                 End Try
 
-                line = .Rows(selectedLine).Cells(4).Value.ToString
+                line = .Rows(selectedLine).Cells(MainForm.dgvColExeFile).Value.ToString
 
                 tbModul.Text = ""
                 tbSub.Text = ""
@@ -123,7 +123,7 @@ Public Class EditMask
                     gbMacro.Enabled = False
                 End If
 
-                tbTooltipp.Text = .Rows(selectedLine).Cells(5).Value.ToString
+                tbTooltipp.Text = .Rows(selectedLine).Cells(MainForm.dgvcolTooltipp).Value.ToString
             End If
         End With
         interactive = True
@@ -374,11 +374,11 @@ Public Class EditMask
         Dim Pathname As String = MainForm.LongPathname(tbIconFile.Text)
         MainForm.DGVRowBuffer = New Object() {Nothing, "", "", "", "", ""}
         If tbMenueText.Text.Trim = "--" Then
-            MainForm.DGVRowBuffer(0) = New Bitmap(My.Resources.BtnSeparator)
-            MainForm.DGVRowBuffer(1) = "--"
+            MainForm.DGVRowBuffer(MainForm.dgvColIcon) = New Bitmap(My.Resources.BtnSeparator)
+            MainForm.DGVRowBuffer(MainForm.dgvColText) = "--"
         Else
             If System.IO.File.Exists(Pathname) Then
-                MainForm.DGVRowBuffer(0) = New Bitmap(Pathname)
+                MainForm.DGVRowBuffer(MainForm.dgvColIcon) = New Bitmap(Pathname)
             Else
                 MessageBox.Show("Achtung! Icon-Datei " & vbCrLf & _
                                 Pathname & vbCrLf & _
@@ -387,15 +387,15 @@ Public Class EditMask
                 ' buffer.
                 Exit Sub
             End If
-            MainForm.DGVRowBuffer(1) = tbMenueText.Text
-            MainForm.DGVRowBuffer(2) = tbKontext.Text
-            MainForm.DGVRowBuffer(3) = tbIconFile.Text
+            MainForm.DGVRowBuffer(MainForm.dgvColText) = tbMenueText.Text
+            MainForm.DGVRowBuffer(MainForm.dgvColKontext) = tbKontext.Text
+            MainForm.DGVRowBuffer(MainForm.dgvColIconName) = tbIconFile.Text
             If gbMacro.Enabled Then
-                MainForm.DGVRowBuffer(4) = "VBA:" & tbExecFile.Text & "@" & tbModul.Text & "@" & tbSub.Text
+                MainForm.DGVRowBuffer(MainForm.dgvColExeFile) = "VBA:" & tbExecFile.Text & "@" & tbModul.Text & "@" & tbSub.Text
             Else
-                MainForm.DGVRowBuffer(4) = tbExecFile.Text
+                MainForm.DGVRowBuffer(MainForm.dgvColExeFile) = tbExecFile.Text
             End If
-            MainForm.DGVRowBuffer(5) = tbTooltipp.Text
+            MainForm.DGVRowBuffer(MainForm.dgvcolTooltipp) = tbTooltipp.Text
         End If
         ' Within this dialog, the last-used folders are saved only on OK. Cancel does not save
         ' them.

@@ -18,8 +18,7 @@ Public Class MainForm
     Public Const dgvColIcon As Int32 = 0
     ''' <summary>
     ''' These indices must follow the designer's column order: icon image, text, context, icon file,
-    ''' executable, tooltip. ReadFile, SaveFile and CreateImageListFiles rely on it, the latter with
-    ''' a literal 3.
+    ''' executable, tooltip. ReadFile, SaveFile, CreateImageListFiles and the edit dialog rely on it.
     ''' </summary>
     Public Const dgvColText As Int32 = 1
     Public Const dgvColKontext As Int32 = 2
@@ -220,7 +219,7 @@ Public Class MainForm
             For i = 0 To .Rows.Count - 1
                 ' Column 3 holds the icon name as written in the file, so placeholders are
                 ' expanded here before the file is checked.
-                IconFile(i) = LongPathname(.Rows(i).Cells(3).Value.ToString)
+                IconFile(i) = LongPathname(.Rows(i).Cells(dgvColIconName).Value.ToString)
             Next 'anschliessend i Zeile von datagridview um -1 einzubeziehen
         End With
 
@@ -379,7 +378,7 @@ Public Class MainForm
                     For index = 1 To UBound(rowbufferarray)
                         rowbufferarray(index) = ""
                     Next
-                    rowbufferarray(0) = Nothing
+                    rowbufferarray(dgvColIcon) = Nothing
                     ' The prefix test is case-sensitive, but the title is stored upper-cased.
                     ' Example: "MENUE:Tools" becomes "TOOLS".
                     If Strings.Left(line, 6) = "MENUE:" Then
@@ -394,8 +393,8 @@ Public Class MainForm
                         ' SaveFile writes it back as a bare "--".
                         If line.Trim = "--" Then
                             'Sepperator
-                            rowbufferarray(0) = My.Resources.BtnSeparator
-                            rowbufferarray(1) = "--"
+                            rowbufferarray(dgvColIcon) = My.Resources.BtnSeparator
+                            rowbufferarray(dgvColText) = "--"
                         Else
                             ' Fields go to cells 1 to 5 in file order. Missing fields stay "", and
                             ' fields after the fifth are dropped. Example:
@@ -416,7 +415,7 @@ Public Class MainForm
                                                 MessageBox.Show("Bitmap " & Filename & " konnte nicht geladen werden!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                                 bmp = New Bitmap(My.Resources.BtnRemovePressed_16x16)
                                             End If
-                                            rowbufferarray(0) = bmp
+                                            rowbufferarray(dgvColIcon) = bmp
                                         End If
                                     End If
                                 End If
