@@ -14,7 +14,7 @@ Public Class EditMask
     ''' KeyPreview is set, so the form sees keys before the focused control. Enter confirms while
     ''' OK is enabled, and Escape cancels.
     ''' </summary>
-    Private Sub Mainform_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub EditMask_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.Control Then
             Select Case e.KeyCode.ToString().ToUpper()
                 Case "S"

@@ -75,7 +75,7 @@ Public Class MainForm
         SaveRegistry()
     End Sub
 
-    Private Sub Mainform_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub MainForm_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim s As String
         ' Keys are ignored until MainForm_Load has finished. KeyPreview lets the form see them
         ' before the focused control.
@@ -197,20 +197,20 @@ Public Class MainForm
         Dim IconFile As String()
         Dim i As Int32
         Dim j As Int32
-        Dim lh As Int32
-        Dim hs As Int32
-        Dim ls As Int32
-        Dim hl As Int32
+        Dim smallHeight As Int32
+        Dim smallWidth As Int32
+        Dim largeWidth As Int32
+        Dim largeHeight As Int32
         Dim FileName As String
         Dim BmpList() As Image
 
         ' With an empty grid the previous strips are kept as they are.
         If DataGridView.Rows.Count <= 0 Then Exit Sub
 
-        lh = 0
-        hs = 0
-        ls = 0
-        hl = 0
+        smallHeight = 0
+        smallWidth = 0
+        largeWidth = 0
+        largeHeight = 0
 
         i = 0
         With DataGridView
@@ -227,8 +227,8 @@ Public Class MainForm
         ' afterwards with whatever they hold.
         Try
 
-            hs = 0
-            ls = 0
+            smallWidth = 0
+            largeWidth = 0
             ListImageSmall = Nothing
             ListImageLarge = Nothing
             ReDim Preserve BmpList(0 To IconFile.Length - 1)
@@ -249,16 +249,16 @@ Public Class MainForm
                 ' Each entry widens the small strip by 16 px and the large one by 24 px; heights
                 ' stay 16 and 24.
                 ListImageSmall = BmpList(i)
-                lh = 16
-                hs = hs + 16
+                smallHeight = 16
+                smallWidth = smallWidth + 16
                 ListImageLarge = BmpList(i)
-                hl = 24
-                ls = ls + 24
+                largeHeight = 24
+                largeWidth = largeWidth + 24
             Next
             'Icons für LogoIcon und
-            hs += 16
+            smallWidth += 16
             ' This reserves the cell for the placeholder icon appended below.
-            ls += 24
+            largeWidth += 24
             'Platzhalter-Icon
             'fürs Platzhalter-Icon Platz reservieren
             ReDim Preserve BmpList(0 To BmpList.GetUpperBound(0) + 1)
@@ -274,19 +274,19 @@ Public Class MainForm
             ' The logo box turns red while the logo file cannot be found.
             If File.Exists(FileName) Then
                 tbToolbarIcon.BackColor = Color.White
-                hs += 16
-                ls += 24
+                smallWidth += 16
+                largeWidth += 24
                 BmpList(BmpList.GetUpperBound(0)) = Bitmap.FromFile(FileName)
             Else
                 tbToolbarIcon.BackColor = Color.IndianRed
                 FileName = ""
             End If
             'neue ImageList erstellen
-            ListImageSmall = New Bitmap(hs, lh)
-            ListImageLarge = New Bitmap(ls, hl)
+            ListImageSmall = New Bitmap(smallWidth, smallHeight)
+            ListImageLarge = New Bitmap(largeWidth, largeHeight)
             '#########################################
-            hs = 0
-            ls = 0
+            smallWidth = 0
+            largeWidth = 0
             'Kleine Bilder
             Using g As Graphics = Graphics.FromImage(ListImageSmall)
                 'alten Inhalt löschen
@@ -296,9 +296,9 @@ Public Class MainForm
                 For j = 0 To BmpList.Length - 1
                     ' Every image is scaled into its own cell at x = index * 16, whatever its
                     ' original size. The background colour shows through transparent parts.
-                    destRect = New Rectangle(hs, 0, 16, 16)
+                    destRect = New Rectangle(smallWidth, 0, 16, 16)
                     g.DrawImage(BmpList(j), destRect)
-                    hs += 16
+                    smallWidth += 16
                     destRect = Nothing
                 Next
                 ' The preview box is widened to the full strip. MainForm_Paint later caps the
@@ -313,9 +313,9 @@ Public Class MainForm
                 g.Clear(System.Drawing.SystemColors.AppWorkspace)
                 Dim destRect2 As Rectangle
                 For j = 0 To BmpList.Length - 1
-                    destRect2 = New Rectangle(ls, 0, 24, 24)
+                    destRect2 = New Rectangle(largeWidth, 0, 24, 24)
                     g.DrawImage(BmpList(j), destRect2)
-                    ls += 24
+                    largeWidth += 24
                     destRect2 = Nothing
                 Next
                 pbImageListLarge.Width = ListImageLarge.Width
@@ -478,46 +478,46 @@ Public Class MainForm
 
         Status("Speichere Datei " & tbMenuefile.Text)
         ' The writer and the file are closed also when writing fails.
-        Using sr As New StreamWriter(fs, System.Text.Encoding.GetEncoding("iso8859-1"))
+        Using sw As New StreamWriter(fs, System.Text.Encoding.GetEncoding("iso8859-1"))
 
             ' Every header line starts with "#" in the first column, so ReadFile skips it.
-            sr.WriteLine("# Menüdefinition")
-            sr.WriteLine("# Menüdatei erstellt mit SYLERIX-Menue-Editor Version 2")
-            sr.WriteLine("# Aufbau:")
-            sr.WriteLine("# Kommentare mit Gartenzaun")
-            sr.WriteLine("# Menütitel wird mit MENUE:<Menüname> eingeleitet")
-            sr.WriteLine("# Menüzeile: 1. Menütext, ")
-            sr.WriteLine("#           2. Kontext: Z=Zeichnung, B=Baugruppe, T=Part, N=nichts geöffnet, Kombinationen möglich, z.B. ZP")
-            sr.WriteLine("#           3. BMP-Bild für Menüeintrag, 16x16 Pixel,")
-            sr.WriteLine("#           4. Dateiname mit Pfad des ausführbaren Programmes,")
-            sr.WriteLine("#           5. Hint (Beschreibung in der SYLERIX-Statuszeile)")
-            sr.WriteLine("#")
-            sr.WriteLine("# Alle Einträge mit | getrennt")
-            sr.WriteLine("# Beispiel:  Programm1|ZT|c:\bilder\Bitmap1.bmp|c:\programme\programm1\Programm1.exe")
-            sr.WriteLine("# VBA-Makros müssen in dieser Form angegeben werden (Spalte 4):")
-            sr.WriteLine("#           VBA:<Dateiname>@<Modulname>@<Sub-Name>")
-            sr.WriteLine("# Trennlinie bzw. Abstand wird mit -- angegeben")
-            sr.WriteLine("#")
-            sr.WriteLine("# Platzhalter für ausführbare Programme: %EXEPATH%")
-            sr.WriteLine("# %EXEPATH% wird ersetzt durch den Registry-Eintrag")
-            sr.WriteLine("# [HKEY_CURRENT_USER\Software\VB and VBA Program Settings\BRAVIBEX\Einstellungen], Zeichenfolge ""SYLERIX-VB-PATH""")
-            sr.WriteLine("# Wenn dieser Registry-Eintrag nicht existiert, wird hier ""C:\Program Files (x86)"" verwendet")
-            sr.WriteLine("#")
-            sr.WriteLine("# Platzhalter für ausführbare Programme: %MACROPATH%")
-            sr.WriteLine("# %MACROPATH% wird ersetzt durch den Registry-Eintrag")
-            sr.WriteLine("# [HKEY_CURRENT_USER\Software\VB and VBA Program Settings\BRAVIBEX\Einstellungen], Zeichenfolge ""SYLERIX-MACRO-PATH""")
-            sr.WriteLine("# Wenn dieser Registry-Eintrag nicht existiert, wird hier ""c:\programme\solidworks\macros"" verwendet")
-            sr.WriteLine("#")
-            sr.WriteLine("##################################################################")
-            sr.WriteLine("#")
-            sr.WriteLine("# Menütitel:")
-            sr.WriteLine("MENUE:" & Trim(tbMenueTitle.Text))
-            sr.WriteLine("#")
-            sr.WriteLine("# LOGO-Bitmap (BMP-Datei mit vorzugsweise 24x24 Pixeln)")
+            sw.WriteLine("# Menüdefinition")
+            sw.WriteLine("# Menüdatei erstellt mit SYLERIX-Menue-Editor Version 2")
+            sw.WriteLine("# Aufbau:")
+            sw.WriteLine("# Kommentare mit Gartenzaun")
+            sw.WriteLine("# Menütitel wird mit MENUE:<Menüname> eingeleitet")
+            sw.WriteLine("# Menüzeile: 1. Menütext, ")
+            sw.WriteLine("#           2. Kontext: Z=Zeichnung, B=Baugruppe, T=Part, N=nichts geöffnet, Kombinationen möglich, z.B. ZP")
+            sw.WriteLine("#           3. BMP-Bild für Menüeintrag, 16x16 Pixel,")
+            sw.WriteLine("#           4. Dateiname mit Pfad des ausführbaren Programmes,")
+            sw.WriteLine("#           5. Hint (Beschreibung in der SYLERIX-Statuszeile)")
+            sw.WriteLine("#")
+            sw.WriteLine("# Alle Einträge mit | getrennt")
+            sw.WriteLine("# Beispiel:  Programm1|ZT|c:\bilder\Bitmap1.bmp|c:\programme\programm1\Programm1.exe")
+            sw.WriteLine("# VBA-Makros müssen in dieser Form angegeben werden (Spalte 4):")
+            sw.WriteLine("#           VBA:<Dateiname>@<Modulname>@<Sub-Name>")
+            sw.WriteLine("# Trennlinie bzw. Abstand wird mit -- angegeben")
+            sw.WriteLine("#")
+            sw.WriteLine("# Platzhalter für ausführbare Programme: %EXEPATH%")
+            sw.WriteLine("# %EXEPATH% wird ersetzt durch den Registry-Eintrag")
+            sw.WriteLine("# [HKEY_CURRENT_USER\Software\VB and VBA Program Settings\BRAVIBEX\Einstellungen], Zeichenfolge ""SYLERIX-VB-PATH""")
+            sw.WriteLine("# Wenn dieser Registry-Eintrag nicht existiert, wird hier ""C:\Program Files (x86)"" verwendet")
+            sw.WriteLine("#")
+            sw.WriteLine("# Platzhalter für ausführbare Programme: %MACROPATH%")
+            sw.WriteLine("# %MACROPATH% wird ersetzt durch den Registry-Eintrag")
+            sw.WriteLine("# [HKEY_CURRENT_USER\Software\VB and VBA Program Settings\BRAVIBEX\Einstellungen], Zeichenfolge ""SYLERIX-MACRO-PATH""")
+            sw.WriteLine("# Wenn dieser Registry-Eintrag nicht existiert, wird hier ""c:\programme\solidworks\macros"" verwendet")
+            sw.WriteLine("#")
+            sw.WriteLine("##################################################################")
+            sw.WriteLine("#")
+            sw.WriteLine("# Menütitel:")
+            sw.WriteLine("MENUE:" & Trim(tbMenueTitle.Text))
+            sw.WriteLine("#")
+            sw.WriteLine("# LOGO-Bitmap (BMP-Datei mit vorzugsweise 24x24 Pixeln)")
             ' The logo path is written with placeholders again, the reverse of what ReadFile did.
-            sr.WriteLine("LOGO:" & Shortpathname(Trim(tbToolbarIcon.Text)))
-            sr.WriteLine("#")
-            sr.WriteLine("# Inhalt:")
+            sw.WriteLine("LOGO:" & Shortpathname(Trim(tbToolbarIcon.Text)))
+            sw.WriteLine("#")
+            sw.WriteLine("# Inhalt:")
             If (DataGridView.Rows.Count > 0) Then
                 For zeilennummer = 0 To DataGridView.Rows.Count - 1
                     zeilenkopf = ""
@@ -532,7 +532,7 @@ Public Class MainForm
                                 zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColExeFile).Value
                                 zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvcolTooltipp).Value
                             End If 'Text = "--"
-                            sr.WriteLine(zeilenkopf)
+                            sw.WriteLine(zeilenkopf)
                         End If
                     End With
                 Next 'zeilennummer
@@ -541,7 +541,7 @@ Public Class MainForm
                 MessageBox.Show("Keine Zeilen zum Schreiben vorhanden.", FormTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
-            sr.Close()
+            sw.Close()
         End Using
         fs.Close()
         Status("Speichere ListBitmaps ...")
@@ -584,7 +584,7 @@ Public Class MainForm
         TSStatusLabel.Text = txt
     End Sub
 
-    Private Sub DataGridView_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView.CellDoubleClick
+    Private Sub DataGridView_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView.CellDoubleClick
         TSB_EDIT_Click(sender, e)
     End Sub
 
