@@ -53,8 +53,6 @@ Public Class EditMask
             Else
                 selectedLine = .CurrentCell.RowIndex
             End If
-            Dim maxline As Integer = .Rows.Count
-            line = maxline.ToString
             cbN.Checked = False
             cbZ.Checked = False
             cbB.Checked = False
@@ -269,8 +267,6 @@ Public Class EditMask
     ''' For a macro, module and sub must also be filled in.
     ''' </summary>
     Public Sub CheckIfAllFilled()
-        Dim result As Boolean = True
-
         If Not interactive Then Exit Sub
 
         If tbMenueText.Text.Trim = "--" Then
@@ -308,7 +304,6 @@ Public Class EditMask
         End If
 
         TSB_OK.Enabled = True
-        Exit Sub
     End Sub
 
     Public Sub CheckIfSeperator()

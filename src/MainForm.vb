@@ -47,7 +47,6 @@ Public Class MainForm
     ''' <remarks></remarks>
     Public Function LongPathname(ByVal shortPathName As String) As String
         'Ersetzt die Platzhalter in einem Dateinamen aus der Konfiguration
-        LongPathname = ""
         ' Placeholders are replaced in this order, macro path first. Example: "%MACROPATH%\a.bmp"
         ' with the macro path "C:\m" gives "C:\m\a.bmp". Text without a placeholder comes back
         ' unchanged.
@@ -207,17 +206,11 @@ Public Class MainForm
         ' With an empty grid the previous strips are kept as they are.
         If DataGridView.Rows.Count <= 0 Then Exit Sub
 
-        smallHeight = 0
-        smallWidth = 0
-        largeWidth = 0
-        largeHeight = 0
-
-        i = 0
         With DataGridView
             'Icons in der DataGridView in die ImageList kopieren
             ReDim Preserve IconFile(.Rows.Count - 1)
             For i = 0 To .Rows.Count - 1
-                ' Column 3 holds the icon name as written in the file, so placeholders are
+                ' The icon name column holds the name as written in the file, so placeholders are
                 ' expanded here before the file is checked.
                 IconFile(i) = LongPathname(.Rows(i).Cells(dgvColIconName).Value.ToString)
             Next 'anschliessend i Zeile von datagridview um -1 einzubeziehen
@@ -233,7 +226,7 @@ Public Class MainForm
             ListImageLarge = Nothing
             ReDim Preserve BmpList(0 To IconFile.Length - 1)
 
-            For i = 0 To IconFile.Length - 1 Step 1
+            For i = 0 To IconFile.Length - 1
                 'SmallIcons
                 If IconFile(i) = "" Then
                     'Bei Trennlinie das Bild eine wsnderplatte verwenden
@@ -299,7 +292,6 @@ Public Class MainForm
                     destRect = New Rectangle(smallWidth, 0, 16, 16)
                     g.DrawImage(BmpList(j), destRect)
                     smallWidth += 16
-                    destRect = Nothing
                 Next
                 ' The preview box is widened to the full strip. MainForm_Paint later caps the
                 ' large one at the grid's right edge.
@@ -316,7 +308,6 @@ Public Class MainForm
                     destRect2 = New Rectangle(largeWidth, 0, 24, 24)
                     g.DrawImage(BmpList(j), destRect2)
                     largeWidth += 24
-                    destRect2 = Nothing
                 Next
                 pbImageListLarge.Width = ListImageLarge.Width
                 pbImageListLarge.Image = ListImageLarge
@@ -445,7 +436,6 @@ Public Class MainForm
     ''' <remarks></remarks>
     Public Function SaveFile()
         Dim zeilenkopf As String
-        Dim zeilenende As String
         Dim zeilennummer As Byte
         Dim fs As FileStream
 
@@ -520,7 +510,6 @@ Public Class MainForm
             sw.WriteLine("# Inhalt:")
             If (DataGridView.Rows.Count > 0) Then
                 For zeilennummer = 0 To DataGridView.Rows.Count - 1
-                    zeilenkopf = ""
                     With Me.DataGridView
                         zeilenkopf = .Rows(zeilennummer).Cells(dgvColText).Value
                         ' Rows with blank text are left out. Other fields are written as stored, e.g.
