@@ -121,7 +121,7 @@ Public Class EditMask
                     gbMacro.Enabled = False
                 End If
 
-                tbTooltipp.Text = .Rows(selectedLine).Cells(MainForm.dgvcolTooltipp).Value.ToString
+                tbTooltipp.Text = .Rows(selectedLine).Cells(MainForm.dgvColTooltipp).Value.ToString
             End If
         End With
         interactive = True
@@ -390,7 +390,7 @@ Public Class EditMask
             Else
                 MainForm.DGVRowBuffer(MainForm.dgvColExeFile) = tbExecFile.Text
             End If
-            MainForm.DGVRowBuffer(MainForm.dgvcolTooltipp) = tbTooltipp.Text
+            MainForm.DGVRowBuffer(MainForm.dgvColTooltipp) = tbTooltipp.Text
         End If
         ' Within this dialog, the last-used folders are saved only on OK. Cancel does not save
         ' them.

@@ -24,7 +24,7 @@ Public Class MainForm
     Public Const dgvColKontext As Int32 = 2
     Public Const dgvColIconName As Int32 = 3
     Public Const dgvColExeFile As Int32 = 4
-    Public Const dgvcolTooltipp As Int32 = 5
+    Public Const dgvColTooltipp As Int32 = 5
 
     Public imageList As String()
     Public ListImageSmall As Image = Nothing
@@ -519,7 +519,7 @@ Public Class MainForm
                                 zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColKontext).Value
                                 zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColIconName).Value
                                 zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColExeFile).Value
-                                zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvcolTooltipp).Value
+                                zeilenkopf = zeilenkopf & "|" & .Rows(zeilennummer).Cells(dgvColTooltipp).Value
                             End If 'Text = "--"
                             sw.WriteLine(zeilenkopf)
                         End If
